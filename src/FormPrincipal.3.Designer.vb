@@ -1,0 +1,66 @@
+Partial Class FormPrincipal
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents ButtonImportarEmpleados As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialogEmpleados As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents LabelCantidadEmpleados As System.Windows.Forms.Label
+    Friend WithEvents LabelCantidadAfiliados As System.Windows.Forms.Label
+    Friend WithEvents MaskedTextBoxCuitAlta As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents MaskedTextBoxCUILAlta As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents DateTimePickerIngresoEmpleado As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DateTimePickerSegundoVencimiento As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents LabelFechaVencimiento As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents RadioButtonSegundoVencimiento As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButtonPrimerVencimiento As System.Windows.Forms.RadioButton
+    Friend WithEvents DataGridViewDeclaras As System.Windows.Forms.DataGridView
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents LabelAfiliadosDeclara As System.Windows.Forms.Label
+    Friend WithEvents LabelEmpleadosDeclara As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents LabeTotalDeposito As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents LabelTotalIntereses As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents LabelTotalOtros As System.Windows.Forms.Label
+    Friend WithEvents Labe22 As System.Windows.Forms.Label
+    Friend WithEvents LabelTotalCuota As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents LabelTotalAporte As System.Windows.Forms.Label
+    Friend WithEvents ButtonGeneraDeclara As System.Windows.Forms.Button
+    Friend WithEvents PanelGrabar As System.Windows.Forms.Panel
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxOtrosConceptos As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonGrabaAportes As System.Windows.Forms.Button
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxCuota As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxAporte As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents LabelCUILGenera As System.Windows.Forms.Label
+    Friend WithEvents TextBoxRemuneracion As System.Windows.Forms.TextBox
+    Friend WithEvents PanelOpciones As System.Windows.Forms.Panel
+    Friend WithEvents ButtonGrabar As System.Windows.Forms.Button
+    Friend WithEvents ButtonImportarAportes As System.Windows.Forms.Button
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripProgressBar As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ButtonBejerman As System.Windows.Forms.Button
+
+    Friend WithEvents PanelEsctruturaBejerman As System.Windows.Forms.Panel
+    Friend WithEvents ComboBoxSheet As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxCuota As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxAporte As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxRemuneracion As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxCUIL As System.Windows.Forms.ComboBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+End Class
