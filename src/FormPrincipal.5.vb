@@ -71,7 +71,7 @@ Partial Public Class FormPrincipal
 
     End Sub
 
-    Private Sub FormPrincipal_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FormPrincipal_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Activated fires every time the window regains focus. The flag limits the startup checks
         ' and timers to the first activation.
         If FormActivado = False Then

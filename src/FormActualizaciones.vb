@@ -1,0 +1,3 @@
+Public Class FormActualizaciones
+    Inherits System.Windows.Forms.Form
+End Class

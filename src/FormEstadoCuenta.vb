@@ -1,0 +1,3 @@
+Public Class FormEstadoCuenta
+    Inherits System.Windows.Forms.Form
+End Class
