@@ -18,6 +18,8 @@ Partial Public Class FormPrincipal
                 End If
             Next
         End If
+        LeerConexion()
+        VerificarDatosConexion()
         MensajeErrorEstudioContable = "Complete los datos del estudio contable: razón social, dirección, localidad, teléfono y mail"
         ActivaBarra()
         IniciaPrograma = False
@@ -35,7 +37,24 @@ Partial Public Class FormPrincipal
         UltraExplorerBar1.Enabled = False
     End Sub
 
+    ''' <summary>
+    ''' Loads the five accounting-firm values into their boxes, each coloured by its rule.
+    ''' </summary>
     Private Sub PreparaGroupBoxConta()
+        Dim Cajas As TextBox() = {TextBoxRazonSocialConta, TextBoxDireccionConta, TextBoxLocalidadConta, TextBoxTelefonoConta, TextBoxMailConta}
+        Dim Claves As String() = {"CONAPE", "CONDOM", "CONLOC", "CONTEL", "CONMAIL"}
+        For i As Integer = 0 To 4
+            cmd = New SqlCeCommand("SELECT DatoTexto FROM Dominios WHERE IdDominio = @IdDominio", conn)
+            cmd.Parameters.AddWithValue("@IdDominio", Claves(i))
+            rdr = cmd.ExecuteReader
+            Cajas(i).Text = If(rdr.Read AndAlso Not IsDBNull(rdr("DatoTexto")), CStr(rdr("DatoTexto")), "")
+        Next
+        TextBoxRazonSocialConta_TextChanged(TextBoxRazonSocialConta, EventArgs.Empty)
+        TextBoxDireccionConta_TextChanged(TextBoxDireccionConta, EventArgs.Empty)
+        TextBoxLocalidadConta_TextChanged(TextBoxLocalidadConta, EventArgs.Empty)
+        TextBoxTelefonoConta_TextChanged(TextBoxTelefonoConta, EventArgs.Empty)
+        TextBoxMailConta_TextChanged(TextBoxMailConta, EventArgs.Empty)
+        TextBoxRazonSocialConta.Focus()
     End Sub
 
     Private Sub PreparaGroupBoxEmpresa()

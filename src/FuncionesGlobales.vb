@@ -10,8 +10,25 @@ Public Module FuncionesGlobales
     Public Xml_Credentials_pass As String
     Public PathDescargar As String = Application.StartupPath
 
-    Public Sub BajarArchivo(ByVal Archivo As String)
-    End Sub
+    ''' <summary>
+    ''' Downloads the file from the download server into PathDescargar, through the proxy that
+    ''' ConectaELROTOR-Pna.xml names. A failed download leaves the file as it was.
+    ''' </summary>
+    Public Function BajarArchivo(ByVal Archivo As String) As Boolean
+        Try
+            Using Cliente As New System.Net.WebClient
+                If Xml_proxy <> "" Then
+                    Cliente.Proxy = New System.Net.WebProxy(Xml_proxy) With {
+                        .Credentials = New System.Net.NetworkCredential(Xml_Credentials_usr, Xml_Credentials_pass)}
+                End If
+                Dim Datos As Byte() = Cliente.DownloadData(My.Settings.ServidorDescargas & Uri.EscapeDataString(Archivo))
+                My.Computer.FileSystem.WriteAllBytes(System.IO.Path.Combine(PathDescargar, Archivo), Datos, False)
+            End Using
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
 
     ''' <summary>
     ''' The number as SQL text, with a point as decimal separator whatever the culture.

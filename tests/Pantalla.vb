@@ -1,6 +1,3 @@
-Imports System.IO
-Imports System.Reflection
-
 ''' <summary>
 ''' Starts FormPrincipal as the program does and answers its modal dialogs: each message box is
 ''' recorded in Mensajes and answered OK, each file dialog with the next path in Archivos.
