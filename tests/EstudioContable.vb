@@ -1,23 +1,12 @@
 Public Class EstudioContable
 
-    Private Shared ReadOnly Validos As String() = {"ESTUDIO PEREZ", "SAN MARTIN 123", "PARANA", "0343 4555-1234", "estudio@perez.com.ar"}
-
-    Private Shared Sub Completar(ByVal f As FormPrincipal, ByVal valores As String())
-        f.ButtonDatosConta.PerformClick()
-        Dim Cajas = {f.TextBoxRazonSocialConta, f.TextBoxDireccionConta, f.TextBoxLocalidadConta, f.TextBoxTelefonoConta, f.TextBoxMailConta}
-        For i = 0 To 4
-            Cajas(i).Text = valores(i)
-        Next
-        f.ButtonModificaConta.PerformClick()
-    End Sub
-
     <Fact>
     Public Sub ArranqueBajaLosArchivosDelServidor()
         Dim Origen = Path.Combine(Carpeta, "Descargas")
         For Each Archivo In Directory.GetFiles(Origen)
             File.Delete(Path.Combine(Carpeta, Path.GetFileName(Archivo)))
         Next
-        Using Servidor.Iniciar(Servidor.Direccion, Origen)
+        Using Servidor.Iniciar(Servidor.Direccion, Carpeta)
             Abrir()
             Cerrar()
         End Using
@@ -41,7 +30,7 @@ Public Class EstudioContable
             Assert.Equal(Color.PaleVioletRed, f.TextBoxLocalidadConta.BackColor)
             f.TextBoxLocalidadConta.Text = "PARA"
             Assert.Equal(Color.PaleGreen, f.TextBoxLocalidadConta.BackColor)
-            Completar(f, Validos)
+            CompletarEstudio(f)
             Assert.Equal({"Los datos del estudio contable fueron modificados"}, Mensajes)
             Assert.False(f.GroupBoxEstudioContable.Visible)
             Assert.True(f.UltraExplorerBar1.Enabled)
@@ -51,7 +40,7 @@ Public Class EstudioContable
         f = Abrir(BaseNueva:=False)
         Try
             f.ButtonDatosConta.PerformClick()
-            Assert.Equal(Validos, {f.TextBoxRazonSocialConta.Text, f.TextBoxDireccionConta.Text, f.TextBoxLocalidadConta.Text, f.TextBoxTelefonoConta.Text, f.TextBoxMailConta.Text})
+            Assert.Equal(EstudioValido, {f.TextBoxRazonSocialConta.Text, f.TextBoxDireccionConta.Text, f.TextBoxLocalidadConta.Text, f.TextBoxTelefonoConta.Text, f.TextBoxMailConta.Text})
             Assert.Equal(Color.PaleGreen, f.TextBoxMailConta.BackColor)
         Finally
             Cerrar()
@@ -64,7 +53,7 @@ Public Class EstudioContable
         Try
             Dim Paneles = {f.GroupBoxEmpresa, f.GroupBoxEmpleados, f.GroupBoxGeneracion}
             Dim Botones = {f.ButtonEmpresas, f.ButtonEmpleados, f.ButtonGenerar}
-            Completar(f, {"ESTUDIO PEREZ", "SAN MARTIN 123", "PARANA", "0343 4555-1234", "estudio@perez"})
+            CompletarEstudio(f, {"ESTUDIO PEREZ", "SAN MARTIN 123", "PARANA", "0343 4555-1234", "estudio@perez"})
             For i = 0 To 2
                 Mensajes.Clear()
                 f.ButtonContaCierra.PerformClick()
@@ -74,7 +63,7 @@ Public Class EstudioContable
                 Assert.True(f.GroupBoxEstudioContable.Visible)
                 Assert.False(Paneles(i).Visible)
             Next
-            Completar(f, Validos)
+            CompletarEstudio(f)
             For i = 0 To 2
                 Mensajes.Clear()
                 Llamar(f, "ActivaBarra")
@@ -102,7 +91,7 @@ Public Class EstudioContable
                          ({"ESTUDIO PEREZ", "SAN MARTIN 123", "PARANA", "4555-1234", "a@b"}, False),
                          ({"        ", "SAN MARTIN 123", "PARANA", "4555-1234", "a@b.ar"}, False)}
             For Each Caso In Casos
-                Completar(f, Caso.Item1)
+                CompletarEstudio(f, Caso.Item1)
                 Llamar(f, "VerificarConta")
                 Assert.Equal(Caso.Item2, Campo(f, "DatosConta"))
             Next

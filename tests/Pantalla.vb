@@ -21,7 +21,7 @@ Friend Module Pantalla
         Mensajes.Clear()
         Archivos.Clear()
         Reloj = New Timer With {.Interval = 50, .Enabled = True}
-        Abierto = New FormPrincipal
+        Abierto = JalroRix.My.MyProject.Forms.FormPrincipal
         Abierto.Show()
         GetType(Form).GetMethod("OnActivated", Oculto).Invoke(Abierto, {EventArgs.Empty})
         Application.DoEvents()
@@ -33,6 +33,20 @@ Friend Module Pantalla
         Abierto.Dispose()
         conn.Close()
         Reloj.Dispose()
+    End Sub
+
+    Friend ReadOnly EstudioValido As String() = {"ESTUDIO PEREZ", "SAN MARTIN 123", "PARANA", "0343 4555-1234", "estudio@perez.com.ar"}
+
+    ''' <summary>
+    ''' Saves the accounting firm's data through its panel, and closes the panel.
+    ''' </summary>
+    Friend Sub CompletarEstudio(ByVal f As FormPrincipal, Optional ByVal valores As String() = Nothing)
+        f.ButtonDatosConta.PerformClick()
+        Dim Cajas = {f.TextBoxRazonSocialConta, f.TextBoxDireccionConta, f.TextBoxLocalidadConta, f.TextBoxTelefonoConta, f.TextBoxMailConta}
+        For i = 0 To 4
+            Cajas(i).Text = If(valores, EstudioValido)(i)
+        Next
+        f.ButtonModificaConta.PerformClick()
     End Sub
 
     Friend Function Llamar(ByVal objeto As Object, ByVal metodo As String, ParamArray argumentos As Object()) As Object

@@ -31,6 +31,42 @@ Namespace My
                 Return CType(Me("ServidorDescargas"), String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8077/wsaa")> _
+        Public ReadOnly Property ServicioLogin() As String
+            Get
+                Return CType(Me("ServicioLogin"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8077/padron")> _
+        Public ReadOnly Property ServicioPadron() As String
+            Get
+                Return CType(Me("ServicioPadron"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("20123456786")> _
+        Public ReadOnly Property CuitRepresentada() As String
+            Get
+                Return CType(Me("CuitRepresentada"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("jalrorix")> _
+        Public ReadOnly Property ClaveCertificado() As String
+            Get
+                Return CType(Me("ClaveCertificado"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -106,6 +106,10 @@ Namespace System.Data.SqlServerCe
         End Function
 
         Public Function ExecuteReader() As SqlCeDataReader
+            Return New SqlCeDataReader(Leer())
+        End Function
+
+        Friend Function Leer() As DataTable
             Dim tabla As New DataTable
             Using lector = Base.ExecuteReader()
                 For i = 0 To lector.FieldCount - 1
@@ -117,12 +121,26 @@ Namespace System.Data.SqlServerCe
                     tabla.Rows.Add(valores)
                 Loop
             End Using
-            Return New SqlCeDataReader(tabla)
+            Return tabla
         End Function
 
         Public Sub Dispose() Implements IDisposable.Dispose
             Base.Dispose()
         End Sub
+    End Class
+
+    Public Class SqlCeDataAdapter
+        Private ReadOnly Comando As SqlCeCommand
+
+        Public Sub New(ByVal selectCommand As SqlCeCommand)
+            Comando = selectCommand
+        End Sub
+
+        Public Function Fill(ByVal dataTable As DataTable) As Integer
+            Dim Filas As DataTable = Comando.Leer()
+            dataTable.Merge(Filas)
+            Return Filas.Rows.Count
+        End Function
     End Class
 
     Public Class SqlCeDataReader
