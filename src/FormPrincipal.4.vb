@@ -215,11 +215,8 @@ Partial Public Class FormPrincipal
         Try
             cmd = New SqlCeCommand("ALTER TABLE [Empleados] ADD [FechaBaja] DATETIME", conn)
             cmd.ExecuteNonQuery()
-        Catch ex As Exception
-        End Try
-        Try
-            ' This runs on every start and writes the fixed date to every row with Activo = 'N'.
-            ' Any FechaBaja already stored on those rows is overwritten.
+            ' Only when the column was just added: the employees already inactive get the fixed
+            ' date, and a FechaBaja stored later stays as it is.
             cmd = New SqlCeCommand("UPDATE Empleados SET FechaBaja = '2019-01-01' WHERE  Activo = 'N'", conn)
             cmd.ExecuteNonQuery()
         Catch ex As Exception

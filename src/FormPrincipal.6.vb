@@ -57,9 +57,6 @@ Partial Public Class FormPrincipal
         TextBoxRazonSocialConta.Focus()
     End Sub
 
-    Private Sub PreparaGroupBoxEmpleado()
-    End Sub
-
     Private Sub PreparaGroupBoxGenerar()
     End Sub
 

@@ -117,19 +117,20 @@ Partial Public Class FormPrincipal
     ''' <summary>
     ''' The CUIT and CUIL boxes take digits; Enter moves on to the next box.
     ''' </summary>
-    Private Sub MaskedTextBoxCuitAlta_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MaskedTextBoxCuitAlta.KeyPress
+    Private Sub MaskedTextBoxCuitAlta_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MaskedTextBoxCuitAlta.KeyPress, MaskedTextBoxCUILAlta.KeyPress
         If SoloNumerosCUI(CShort(Asc(e.KeyChar))) = 0 Then e.Handled = True
         If e.KeyChar = vbCr Then SendKeys.Send("{TAB}")
     End Sub
 
     ''' <summary>
-    ''' The company's name, address and locality take what the accounting firm's boxes take.
+    ''' The company's name, address and locality, and the employee's name, take what the
+    ''' accounting firm's boxes take.
     ''' </summary>
-    Private Sub TextBoxDescripcion_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxDescripcion.KeyPress, TextBoxDomicilio.KeyPress, TextBoxLocalidad.KeyPress
+    Private Sub TextBoxDescripcion_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles TextBoxDescripcion.KeyPress, TextBoxDomicilio.KeyPress, TextBoxLocalidad.KeyPress, TextBoxNombreApellido.KeyPress
         TextBoxRazonSocialConta_KeyPress(sender, e)
     End Sub
 
-    Private Sub CheckBoxActivaEmpresa_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles CheckBoxActivaEmpresa.KeyPress
+    Private Sub CheckBoxActivaEmpresa_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles CheckBoxActivaEmpresa.KeyPress, CheckBoxActivo.KeyPress, CheckBoxAfiliado.KeyPress
         If e.KeyChar = vbCr Then SendKeys.Send("{TAB}")
     End Sub
 

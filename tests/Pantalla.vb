@@ -83,6 +83,7 @@ Friend Module Pantalla
             If ventana IsNot Nothing AndAlso ventana.Visible Then
                 If Archivos.Count > 0 Then
                     dialogo.FileName = Archivos.Dequeue()
+                    GetType(FileDialog).GetMethod("CleanupOnClose", Oculto).Invoke(dialogo, Nothing)
                     ventana.DialogResult = DialogResult.OK
                 Else
                     ventana.DialogResult = DialogResult.Cancel
