@@ -40,3 +40,10 @@ CREATE TABLE Dominios (
     DatoTexto nvarchar(100),
     DatoNumerico NUMERIC(12,4)
 );
+INSERT INTO Dominios ( IdDominio, DatoTexto, DatoNumerico ) VALUES
+    ('VTODIA', 'Día del mes siguiente al período en que vence la declaración', 15),
+    ('VTOPEL', 'Día del mes siguiente al período en que vence el pago electrónico', 20),
+    ('TASINT', 'Tasa de interés mensual por pago al segundo vencimiento, en %', 3),
+    ('MINCUO', 'Cuota mínima del afiliado', 1500),
+    ('PORAPO', 'Porcentaje de aporte sobre la remuneración', 2),
+    ('PORCUO', 'Porcentaje de cuota sobre la remuneración del afiliado', 3);

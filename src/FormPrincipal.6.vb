@@ -57,16 +57,4 @@ Partial Public Class FormPrincipal
         TextBoxRazonSocialConta.Focus()
     End Sub
 
-    Private Sub PreparaGroupBoxGenerar()
-    End Sub
-
-    Private Sub BuscarVencimientos()
-    End Sub
-
-    Private Sub CargarGrillaDeclara()
-    End Sub
-
-    Private Sub CalcularIntereses()
-    End Sub
-
 End Class

@@ -2,12 +2,13 @@ Partial Public Class FormPrincipal
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' The employees panel at rest: no company chosen, no employees and no save button.
+    ''' The employees panel at rest: the combo to choose a company, whose labels then cover it,
+    ''' no employees and no save button.
     ''' </summary>
     Private Sub PreparaGroupBoxEmpleado()
         LlenarComboEmpresas(ComboBoxEmpresasEmpleados)
-        LabelCUITEmpleados.Text = ""
-        LabelDescripcionEmpleados.Text = ""
+        LabelCUITEmpleados.Visible = False
+        LabelDescripcionEmpleados.Visible = False
         DataGridViewEmpleadosEmpresa.DataSource = Nothing
         LabelCantidadEmpleados.Text = "Empleados "
         LabelCantidadAfiliados.Text = "Afiliados"
@@ -38,6 +39,8 @@ Partial Public Class FormPrincipal
         IdEmpresa = CStr(Empresa("IdEmpresa"))
         LabelCUITEmpleados.Text = Empresa("CUIT")
         LabelDescripcionEmpleados.Text = Empresa("Descripcion")
+        LabelCUITEmpleados.Visible = True
+        LabelDescripcionEmpleados.Visible = True
         LimpiarEmpleado()
         CargarGrillaEmpleados()
         ButtonExportaEmpleados.Visible = True
@@ -130,7 +133,7 @@ Partial Public Class FormPrincipal
     End Sub
 
     Private Sub ButtonCancelarEmpleados_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancelarEmpleados.Click
-        LimpiarEmpleado()
+        PreparaGroupBoxEmpleado()
     End Sub
 
     Private Sub ButtonEmpleadosCierra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonEmpleadosCierra.Click

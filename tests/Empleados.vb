@@ -67,6 +67,7 @@ Public Class Empleados
             Archivos.Enqueue(Archivo)
             f.ButtonExportaEmpleados.PerformClick()
             Assert.Equal({"20123456786;GOMEZ ANA;01-03-2020;S"}, File.ReadAllLines(Archivo & ".txt"))
+            f.ButtonCancelarEmpleados.PerformClick()
             f.ComboBoxEmpresasEmpleados.SelectedIndex = 1
             Archivos.Enqueue(Archivo & ".txt")
             f.ButtonImportarEmpleados.PerformClick()
