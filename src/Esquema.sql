@@ -33,7 +33,16 @@ CREATE TABLE Envios (
     Empresa INTEGER,
     Periodo INTEGER,
     Tipo nvarchar(1),
-    SegundoVencimiento nvarchar(8)
+    Vencimiento nvarchar(8),
+    SegundoVencimiento nvarchar(8),
+    Empleados INTEGER,
+    Afiliados INTEGER,
+    TotalAporte NUMERIC(12,2),
+    TotalCuota NUMERIC(12,2),
+    TotalOtros NUMERIC(12,2),
+    TotalIntereses NUMERIC(12,2),
+    TotalDeposito NUMERIC(12,2),
+    FechaGeneracion DATETIME
 );
 CREATE TABLE Dominios (
     IdDominio nvarchar(10) PRIMARY KEY,

@@ -187,7 +187,7 @@ Partial Public Class FormPrincipal
         End If
         LabelFechaVencimiento.Enabled = RadioButtonPrimerVencimiento.Checked
         DateTimePickerSegundoVencimiento.Enabled = RadioButtonSegundoVencimiento.Checked
-        ButtonGeneraDeclara.Enabled = Declaras.Rows.Count > 0
+        ButtonGeneraDeclara.Enabled = True
         CargandoGrillaDeclara = False
     End Sub
 

@@ -18,6 +18,25 @@ Public Class EstudioContable
     End Sub
 
     <Fact>
+    Public Sub ActualizacionesBajaDeNuevoLosArchivos()
+        Dim f = Abrir()
+        Try
+            File.Delete(Path.Combine(Carpeta, "Pagar.jpg"))
+            Llamar(f, "ButtonDescargaActualizaciones_Click_1", f.ButtonDescargaActualizaciones, EventArgs.Empty)
+            Assert.Contains("Pagar.jpg: no se pudo descargar", Ventanas)
+            Assert.False(File.Exists(Path.Combine(Carpeta, "Pagar.jpg")))
+            Ventanas.Clear()
+            Using Servidor.Iniciar(Servidor.Direccion, Carpeta)
+                Llamar(f, "ButtonDescargaActualizaciones_Click_1", f.ButtonDescargaActualizaciones, EventArgs.Empty)
+            End Using
+            Assert.Equal(7, Ventanas.Count)
+            Assert.Contains("Pagar.jpg: " & New FileInfo(Path.Combine(Carpeta, "Descargas", "Pagar.jpg")).Length & " bytes", Ventanas)
+        Finally
+            Cerrar()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DatosDelEstudioSeGrabanYSeVuelvenAMostrar()
         Dim f = Abrir()
         Try

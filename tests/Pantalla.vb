@@ -6,6 +6,7 @@ Friend Module Pantalla
 
     Friend ReadOnly Mensajes As New List(Of String)
     Friend ReadOnly Archivos As New Queue(Of String)
+    Friend ReadOnly Ventanas As New List(Of String)
     Private Const Oculto As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
     Private WithEvents Reloj As Timer
     Private Abierto As FormPrincipal
@@ -20,6 +21,7 @@ Friend Module Pantalla
         If BaseNueva Then File.Delete(Path.Combine(Carpeta, "JalroRix.sdf"))
         Mensajes.Clear()
         Archivos.Clear()
+        Ventanas.Clear()
         Reloj = New Timer With {.Interval = 50, .Enabled = True}
         Abierto = JalroRix.My.MyProject.Forms.FormPrincipal
         Abierto.Show()
@@ -74,6 +76,16 @@ Friend Module Pantalla
         For Each ventana As Form In Application.OpenForms.Cast(Of Form).ToList()
             If ventana.GetType().Name = "MessageBoxForm" AndAlso ventana.Visible Then
                 Mensajes.Add(CStr(Campo(ventana, "msgbox_text")))
+                ventana.DialogResult = DialogResult.OK
+            ElseIf ventana.Visible AndAlso ventana.Modal AndAlso ventana.GetType().Assembly Is GetType(FormPrincipal).Assembly Then
+                ' The program's own dialogs: their lists and grids, a line each, then closed.
+                For Each Control As Control In ventana.Controls
+                    If TypeOf Control Is ListBox Then Ventanas.AddRange(CType(Control, ListBox).Items.Cast(Of String))
+                    If TypeOf Control Is DataGridView Then
+                        Ventanas.AddRange(CType(Control, DataGridView).Rows.Cast(Of DataGridViewRow).Select(
+                            Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.FormattedValue))))
+                    End If
+                Next
                 ventana.DialogResult = DialogResult.OK
             End If
         Next
