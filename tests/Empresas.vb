@@ -12,13 +12,14 @@ Public Class Empresas
 
     <Fact>
     Public Sub EmpresaConCuitActivoSeGrabaVerificadaYSeModifica()
-        Dim f = Abrir()
+        Dim f As FormPrincipal = Nothing
         Try
-            CompletarEstudio(f)
-            f.ButtonEmpresas.PerformClick()
-            Assert.True(f.ComboBoxEmpresasEmpresas.Visible)
-            Assert.False(f.ButtonGrabarEmpresa.Visible Or f.ButtonModificarEmpresa.Visible)
             Using Servidor.Iniciar(Servidor.Direccion, Carpeta)
+                f = Abrir()
+                CompletarEstudio(f)
+                f.ButtonEmpresas.PerformClick()
+                Assert.True(f.ComboBoxEmpresasEmpresas.Visible)
+                Assert.False(f.ButtonGrabarEmpresa.Visible Or f.ButtonModificarEmpresa.Visible)
                 Mensajes.Clear()
                 Cargar(f, "30712345671", "METALURGICA DEL LITORAL SA")
                 Assert.Equal({"La empresa fue grabada"}, Mensajes)
@@ -48,9 +49,9 @@ Public Class Empresas
 
     <Fact>
     Public Sub VerificarCUITSegunElPadron()
-        Dim f = Abrir()
         Try
             Using Servidor.Iniciar(Servidor.Direccion, Carpeta)
+                Dim f = Abrir()
                 Assert.True(Llamar(f, "VerificarCUIT", "30-71234567-1", "T"))
                 Assert.False(Llamar(f, "VerificarCUIT", "30-69876543-3", "T"))
                 Assert.False(Llamar(f, "VerificarCUIT", "30-70000000-6", "T"))
