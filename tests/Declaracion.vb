@@ -137,4 +137,30 @@ Public Class Declaracion
         End Try
     End Sub
 
+    <Fact>
+    Public Sub LasTeclasDeLosImportesYDelPeriodo()
+        Dim f = AbrirPeriodo()
+        Try
+            ' The key that goes into the box, or Nothing when the handler refuses it.
+            Dim Tecla = Function(Manejador As String, Caja As Control, Texto As String, Letra As Char) As Object
+                            Caja.Text = Texto
+                            Dim Evento As New KeyPressEventArgs(Letra)
+                            Llamar(f, Manejador, Caja, Evento)
+                            Return If(Evento.Handled, Nothing, CObj(Evento.KeyChar))
+                        End Function
+            For Each Caja In {f.TextBoxRemuneracion, f.TextBoxAporte, f.TextBoxCuota, f.TextBoxOtrosConceptos}
+                Dim Manejador = Caja.Name & "_KeyPress"
+                Assert.Equal("5"c, Tecla(Manejador, Caja, "", "5"c))
+                Assert.Null(Tecla(Manejador, Caja, "", "a"c))
+                Assert.Equal("."c, Tecla(Manejador, Caja, "12", ","c))
+                Assert.Null(Tecla(Manejador, Caja, "12.5", "."c))
+                Assert.Equal(ChrW(8), Tecla(Manejador, Caja, "12", ChrW(8)))
+            Next
+            Assert.Null(Tecla("MaskedTextBoxPeriodo_KeyPress", f.MaskedTextBoxPeriodo, "202611", "x"c))
+            Assert.Equal("7"c, Tecla("MaskedTextBoxPeriodo_KeyPress", f.MaskedTextBoxPeriodo, "2026", "7"c))
+        Finally
+            Cerrar()
+        End Try
+    End Sub
+
 End Class
