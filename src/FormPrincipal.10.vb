@@ -27,9 +27,7 @@ Partial Public Class FormPrincipal
         cmd.Parameters.AddWithValue("@TotalIntereses", Math.Round(NumTotalIntereses, 2))
         cmd.Parameters.AddWithValue("@TotalDeposito", Math.Round(NumTotalDeposito, 2))
         cmd.Parameters.AddWithValue("@FechaGeneracion", Now)
-        cmd.Parameters.AddWithValue("@Empresa", IdEmpresa)
-        cmd.Parameters.AddWithValue("@Periodo", MaskedTextBoxPeriodo.Text)
-        cmd.Parameters.AddWithValue("@Tipo", IIf(RadioButtonOriginal.Checked, "O", "R"))
+        ParametrosDeclaracion(cmd)
         cmd.Transaction = myTrans
         cmd.ExecuteNonQuery()
         myTrans.Commit(CommitMode.Immediate)

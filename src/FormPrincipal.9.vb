@@ -11,6 +11,15 @@ Partial Public Class FormPrincipal
     Dim EmpleadosCarga As DataTable
     Dim PosicionCarga As Integer
 
+    ''' <summary>
+    ''' The keys of the declaration loaded: the company, the period and the type chosen.
+    ''' </summary>
+    Private Sub ParametrosDeclaracion(ByVal Comando As SqlCeCommand)
+        Comando.Parameters.AddWithValue("@Empresa", IdEmpresa)
+        Comando.Parameters.AddWithValue("@Periodo", MaskedTextBoxPeriodo.Text)
+        Comando.Parameters.AddWithValue("@Tipo", IIf(RadioButtonOriginal.Checked, "O", "R"))
+    End Sub
+
     Private Function DatoNumerico(ByVal IdDominio As String) As Decimal
         cmd = New SqlCeCommand("SELECT DatoNumerico FROM Dominios WHERE IdDominio = @IdDominio", conn)
         cmd.Parameters.AddWithValue("@IdDominio", IdDominio)
@@ -124,20 +133,15 @@ Partial Public Class FormPrincipal
     ''' </summary>
     Private Sub CargarGrillaDeclara()
         CargandoGrillaDeclara = True
-        Dim Tipo As String = IIf(RadioButtonOriginal.Checked, "O", "R")
         cmd = New SqlCeCommand("SELECT SegundoVencimiento FROM Envios WHERE Empresa = @Empresa AND Periodo = @Periodo AND Tipo = @Tipo", conn)
-        cmd.Parameters.AddWithValue("@Empresa", IdEmpresa)
-        cmd.Parameters.AddWithValue("@Periodo", MaskedTextBoxPeriodo.Text)
-        cmd.Parameters.AddWithValue("@Tipo", Tipo)
+        ParametrosDeclaracion(cmd)
         rdr = cmd.ExecuteReader
         Dim SegundoVencimiento As String = "20000101"
         If rdr.Read Then
             SegundoVencimiento = rdr("SegundoVencimiento")
         Else
             cmd = New SqlCeCommand("INSERT INTO Envios ( Empresa, Periodo, Tipo, SegundoVencimiento ) VALUES ( @Empresa, @Periodo, @Tipo, '20000101' )", conn)
-            cmd.Parameters.AddWithValue("@Empresa", IdEmpresa)
-            cmd.Parameters.AddWithValue("@Periodo", MaskedTextBoxPeriodo.Text)
-            cmd.Parameters.AddWithValue("@Tipo", Tipo)
+            ParametrosDeclaracion(cmd)
             cmd.ExecuteNonQuery()
         End If
 
@@ -145,9 +149,7 @@ Partial Public Class FormPrincipal
         cmd = New SqlCeCommand("SELECT e.CUIL, e.Nombre, e.Afiliado, d.Remuneracion, d.Aporte, d.Cuota, d.Otros, d.Intereses " &
                                "FROM Declaras d INNER JOIN Empleados e ON e.IdEmpleado = d.Empleado " &
                                "WHERE d.Empresa = @Empresa AND d.Periodo = @Periodo AND d.Tipo = @Tipo ORDER BY e.Nombre", conn)
-        cmd.Parameters.AddWithValue("@Empresa", IdEmpresa)
-        cmd.Parameters.AddWithValue("@Periodo", MaskedTextBoxPeriodo.Text)
-        cmd.Parameters.AddWithValue("@Tipo", Tipo)
+        ParametrosDeclaracion(cmd)
         Dim Adaptador As New SqlCeDataAdapter(cmd)
         Adaptador.Fill(Declaras)
         DataGridViewDeclaras.DataSource = Declaras
@@ -198,22 +200,17 @@ Partial Public Class FormPrincipal
     ''' </summary>
     Private Sub CalcularIntereses()
         Dim Dias As Long = DateDiff(DateInterval.Day, DateValue(LabelFechaVencimiento.Text), DateTimePickerSegundoVencimiento.Value.Date)
-        Dim Tipo As String = IIf(RadioButtonOriginal.Checked, "O", "R")
         myTrans = conn.BeginTransaction
         cmd = New SqlCeCommand("UPDATE Declaras SET Intereses = ROUND((Aporte + Cuota + Otros) * @Factor, 2) " &
                                "WHERE Periodo = @Periodo AND Tipo = @Tipo AND Empresa = @Empresa", conn)
         cmd.Parameters.AddWithValue("@Factor", TasaInteres / 100 / 30 * Dias)
-        cmd.Parameters.AddWithValue("@Periodo", MaskedTextBoxPeriodo.Text)
-        cmd.Parameters.AddWithValue("@Tipo", Tipo)
-        cmd.Parameters.AddWithValue("@Empresa", IdEmpresa)
+        ParametrosDeclaracion(cmd)
         cmd.Transaction = myTrans
         cmd.ExecuteNonQuery()
         cmd = New SqlCeCommand("UPDATE Envios SET SegundoVencimiento = @SegundoVencimiento " &
                                "WHERE Empresa = @Empresa AND Periodo = @Periodo AND Tipo = @Tipo", conn)
         cmd.Parameters.AddWithValue("@SegundoVencimiento", DateTimePickerSegundoVencimiento.Value.ToString("yyyyMMdd"))
-        cmd.Parameters.AddWithValue("@Empresa", IdEmpresa)
-        cmd.Parameters.AddWithValue("@Periodo", MaskedTextBoxPeriodo.Text)
-        cmd.Parameters.AddWithValue("@Tipo", Tipo)
+        ParametrosDeclaracion(cmd)
         cmd.Transaction = myTrans
         cmd.ExecuteNonQuery()
         myTrans.Commit(CommitMode.Immediate)
@@ -278,20 +275,15 @@ Partial Public Class FormPrincipal
     ''' Saves the amounts of the employee shown in place of any the period held, and shows the next.
     ''' </summary>
     Private Sub ButtonGrabaAportes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGrabaAportes.Click
-        Dim Tipo As String = IIf(RadioButtonOriginal.Checked, "O", "R")
         myTrans = conn.BeginTransaction
         cmd = New SqlCeCommand("DELETE FROM Declaras WHERE Periodo = @Periodo AND Tipo = @Tipo AND Empresa = @Empresa AND Empleado = @Empleado", conn)
-        cmd.Parameters.AddWithValue("@Periodo", MaskedTextBoxPeriodo.Text)
-        cmd.Parameters.AddWithValue("@Tipo", Tipo)
-        cmd.Parameters.AddWithValue("@Empresa", IdEmpresa)
+        ParametrosDeclaracion(cmd)
         cmd.Parameters.AddWithValue("@Empleado", IdEmpleado)
         cmd.Transaction = myTrans
         cmd.ExecuteNonQuery()
         cmd = New SqlCeCommand("INSERT INTO Declaras ( Periodo, Tipo, Empresa, Empleado, Remuneracion, Aporte, Cuota, Otros, Intereses ) " &
                                "VALUES ( @Periodo, @Tipo, @Empresa, @Empleado, @Remuneracion, @Aporte, @Cuota, @Otros, 0 )", conn)
-        cmd.Parameters.AddWithValue("@Periodo", MaskedTextBoxPeriodo.Text)
-        cmd.Parameters.AddWithValue("@Tipo", Tipo)
-        cmd.Parameters.AddWithValue("@Empresa", IdEmpresa)
+        ParametrosDeclaracion(cmd)
         cmd.Parameters.AddWithValue("@Empleado", IdEmpleado)
         cmd.Parameters.AddWithValue("@Remuneracion", Importe(TextBoxRemuneracion))
         cmd.Parameters.AddWithValue("@Aporte", Importe(TextBoxAporte))
