@@ -31,12 +31,12 @@ Public Class Declaracion
         Next
     End Sub
 
-    Private Shared Function Totales(ByVal f As FormPrincipal) As String()
+    Friend Shared Function Totales(ByVal f As FormPrincipal) As String()
         Return {f.LabelEmpleadosDeclara.Text, f.LabelAfiliadosDeclara.Text, f.LabelTotalAporte.Text, f.LabelTotalCuota.Text,
                 f.LabelTotalOtros.Text, f.LabelTotalIntereses.Text, f.LabeTotalDeposito.Text}
     End Function
 
-    Private Shared Function Esperado(ByVal empleados As Integer, ByVal afiliados As Integer, ParamArray montos As Double()) As String()
+    Friend Shared Function Esperado(ByVal empleados As Integer, ByVal afiliados As Integer, ParamArray montos As Double()) As String()
         Return {empleados.ToString(), afiliados.ToString()}.Concat(montos.Select(Function(m) FormatNumber(m, 2))).ToArray()
     End Function
 

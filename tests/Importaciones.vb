@@ -1,13 +1,5 @@
 Public Class Importaciones
 
-    Private Shared Function Totales(ByVal f As FormPrincipal) As String()
-        Return {f.LabelEmpleadosDeclara.Text, f.LabelTotalAporte.Text, f.LabelTotalCuota.Text, f.LabelTotalOtros.Text, f.LabeTotalDeposito.Text}
-    End Function
-
-    Private Shared Function Esperado(ByVal empleados As Integer, ParamArray montos As Double()) As String()
-        Return {empleados.ToString()}.Concat(montos.Select(Function(m) FormatNumber(m, 2))).ToArray()
-    End Function
-
     Private Shared Sub Importar(ByVal f As FormPrincipal, ByVal boton As Button, ByVal ParamArray lineas As String())
         Dim Archivo = Path.GetTempFileName()
         File.WriteAllLines(Archivo, lineas)
@@ -23,7 +15,7 @@ Public Class Importaciones
             f.TabControlGenerar.SelectedIndex = 1
             Importar(f, f.ButtonImportarAportes, "20123456786;10000000;200000;300000;10050", "20285554447;8000000;160000;0;0")
             Assert.Equal({"La importación termino !!"}, Mensajes.Skip(1))
-            Assert.Equal(Esperado(2, 3600, 3000, 100.5, 6700.5), Totales(f))
+            Assert.Equal(Declaracion.Esperado(2, 1, 3600, 3000, 100.5, 0, 6700.5), Declaracion.Totales(f))
         Finally
             Cerrar()
         End Try
@@ -46,7 +38,7 @@ Public Class Importaciones
                 Importar(f, f.ButtonImportarAportes, {"20123456786;1;1;1;1"}.Concat(Mala.Item1).ToArray())
                 Assert.Single(Mensajes)
                 Assert.StartsWith(Mala.Item2, Mensajes(0))
-                Assert.Equal(Esperado(2, 3600, 3000, 100, 6700), Totales(f))
+                Assert.Equal(Declaracion.Esperado(2, 1, 3600, 3000, 100, 0, 6700), Declaracion.Totales(f))
                 Assert.Equal({"1000", "800"}, Consultar("SELECT CAST(Remuneracion / 100 AS INTEGER) AS Fila FROM Declaras ORDER BY Empleado"))
             Next
         Finally
@@ -63,7 +55,7 @@ Public Class Importaciones
                 Space(131) & cuil & Space(229) & remuneracion & Space(2) & aporte & Space(2) & cuota & Space(10)
             Importar(f, f.ButtonHollistor, Linea("20123456786", "0010000000", "-000200000", "-000300000"),
                                            Linea("20285554447", "08.000.000", "-000160000", "0000000000"))
-            Assert.Equal(Esperado(2, 3600, 3000, 0, 6600), Totales(f))
+            Assert.Equal(Declaracion.Esperado(2, 1, 3600, 3000, 0, 0, 6600), Declaracion.Totales(f))
             Assert.Equal({"100000", "80000"}, Consultar("SELECT CAST(Remuneracion AS INTEGER) AS Fila FROM Declaras ORDER BY Empleado"))
         Finally
             Cerrar()
@@ -87,7 +79,7 @@ Public Class Importaciones
             f.ComboBoxCuota.SelectedIndex = 5
             f.ButtonProcesaBejerman.PerformClick()
             Assert.True(f.PanelOpciones.Visible And Not f.PanelEsctruturaBejerman.Visible)
-            Assert.Equal(Esperado(2, 3600, 3000, 0, 6600), Totales(f))
+            Assert.Equal(Declaracion.Esperado(2, 1, 3600, 3000, 0, 0, 6600), Declaracion.Totales(f))
         Finally
             Cerrar()
         End Try
@@ -100,13 +92,13 @@ Public Class Importaciones
             Declaracion.CargarMontos(f, "100000", "2000", "3000", "100", "80000", "1600", "", "0")
             f.MaskedTextBoxPeriodo.Text = "202612"
             Llamar(f, "MaskedTextBoxPeriodo_KeyPress", f.MaskedTextBoxPeriodo, New KeyPressEventArgs(ChrW(13)))
-            Assert.Equal(Esperado(0, 0, 0, 0, 0), Totales(f))
+            Assert.Equal(Declaracion.Esperado(0, 0, 0, 0, 0, 0, 0), Declaracion.Totales(f))
             f.ButtonCopiar.PerformClick()
             Assert.True(f.PanelCopiaPeriodo.Visible)
             f.MaskedTextBoxPeriodoCopia.Text = "202611"
             f.ButtonConfirmaCopia.PerformClick()
             Assert.False(f.PanelCopiaPeriodo.Visible)
-            Assert.Equal(Esperado(2, 3600, 3000, 100, 6700), Totales(f))
+            Assert.Equal(Declaracion.Esperado(2, 1, 3600, 3000, 100, 0, 6700), Declaracion.Totales(f))
             Assert.Equal({"202611", "202611", "202612", "202612"}, Consultar("SELECT Periodo AS Fila FROM Declaras ORDER BY Periodo"))
         Finally
             Cerrar()
