@@ -10,20 +10,12 @@ Namespace System.Data.SqlServerCe
     End Enum
 
     Public Class SqlCeConnection
-        Implements IDisposable
-
         Friend ReadOnly Base As Mono.Data.Sqlite.SqliteConnection
         Private Abierta As SqlCeTransaction
 
         Public Sub New(ByVal connectionString As String)
             Base = New Mono.Data.Sqlite.SqliteConnection(connectionString)
         End Sub
-
-        Public ReadOnly Property State As ConnectionState
-            Get
-                Return Base.State
-            End Get
-        End Property
 
         Public Sub Open()
             Base.Open()
@@ -40,10 +32,6 @@ Namespace System.Data.SqlServerCe
             Abierta = New SqlCeTransaction(Base.BeginTransaction())
             Return Abierta
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Base.Dispose()
-        End Sub
     End Class
 
     Public Class SqlCeTransaction
@@ -99,10 +87,6 @@ Namespace System.Data.SqlServerCe
 
         Public Function ExecuteNonQuery() As Integer
             Return Base.ExecuteNonQuery()
-        End Function
-
-        Public Function ExecuteScalar() As Object
-            Return Base.ExecuteScalar()
         End Function
 
         Public Function ExecuteReader() As SqlCeDataReader
