@@ -304,6 +304,8 @@ Partial Public Class FormPrincipal
     Private Sub ButtonConfirmaCopia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonConfirmaCopia.Click
 
         If CDbl(IdEmpresa) = 0 Then Exit Sub
+        MaskedTextBoxPeriodoCopia.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
+        MaskedTextBoxPeriodoCopia.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
         If MaskedTextBoxPeriodoCopia.Text = "" Then Exit Sub
 
         MaskedTextBoxPeriodo.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
@@ -315,9 +317,6 @@ Partial Public Class FormPrincipal
         cmd.ExecuteNonQuery()
         myTrans.Commit(CommitMode.Immediate)
         cmd.Dispose()
-
-        MaskedTextBoxPeriodoCopia.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
-        MaskedTextBoxPeriodoCopia.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
 
         myTrans = conn.BeginTransaction()
         cmd = New SqlCeCommand("INSERT INTO Declaras " _

@@ -105,4 +105,18 @@ Public Class Importaciones
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CopiarSinPeriodoDejaElAbierto()
+        Dim f = Declaracion.AbrirPeriodo()
+        Try
+            Declaracion.CargarMontos(f, "100000", "2000", "3000", "100", "80000", "1600", "", "0")
+            f.ButtonCopiar.PerformClick()
+            f.MaskedTextBoxPeriodoCopia.Text = ""
+            f.ButtonConfirmaCopia.PerformClick()
+            Assert.Equal({"202611", "202611"}, Consultar("SELECT Periodo AS Fila FROM Declaras ORDER BY Periodo"))
+        Finally
+            Cerrar()
+        End Try
+    End Sub
+
 End Class
