@@ -327,7 +327,9 @@ Partial Public Class FormPrincipal
     End Sub
 
     Private Sub ButtonCancelarGenera_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCancelarGenera.Click
+        IniciaGroupGenerar = True
         PreparaGroupBoxGenerar()
+        IniciaGroupGenerar = False
     End Sub
 
     Private Sub ButtonGeneraCierra_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonGeneraCierra.Click

@@ -163,4 +163,17 @@ Public Class Declaracion
         End Try
     End Sub
 
+    <Fact>
+    Public Sub CancelarDejaElPanelSinEmpresaNiPeriodo()
+        Dim f = AbrirPeriodo()
+        Try
+            f.RadioButtonRectificativa.Checked = True
+            f.ButtonCancelarGenera.PerformClick()
+            Assert.False(f.TabControlGenerar.Enabled)
+            Assert.Equal({"1/202611/O", "1/202611/R"}, Consultar("SELECT Empresa || '/' || Periodo || '/' || Tipo AS Fila FROM Envios ORDER BY Tipo"))
+        Finally
+            Cerrar()
+        End Try
+    End Sub
+
 End Class
