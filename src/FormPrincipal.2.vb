@@ -26,12 +26,13 @@ Partial Public Class FormPrincipal
 
                 Application.DoEvents()
 
+                ' The transaction starts before the file is opened and the delete runs, so a file
+                ' that can't be opened, a rejected line or an exception rolls back the delete as
+                ' well. The period's earlier declarations then stay as they were, and nothing is
+                ' half-imported.
+                myTrans = conn.BeginTransaction
                 ' Abre el archivo de aportes
                 FileOpen(1, OpenFileDialogEmpleados.FileName, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
-                ' The transaction starts before the delete, so a rejected line or an exception
-                ' rolls back the delete as well. The period's earlier declarations then stay as
-                ' they were, and nothing is half-imported.
-                myTrans = conn.BeginTransaction
 
                 ' Borra si hubiera empleados de la empresa declarados
                 cmd = New SqlCeCommand("DELETE FROM Declaras WHERE Empresa = @Empresa " & _

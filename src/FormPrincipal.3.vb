@@ -182,15 +182,15 @@ Partial Public Class FormPrincipal
             CargarGrillaDeclara()
 
         Catch ex As Exception
+            myTrans.Rollback()
             MsgBox(ex.Message)
             Exit Sub
-        Finally
-
-            objXLWb.Close()
-            objXLApp.Quit()
-            releaseObject(objXLApp)
-            releaseObject(objXLWb)
         End Try
+
+        objXLWb.Close()
+        objXLApp.Quit()
+        releaseObject(objXLApp)
+        releaseObject(objXLWb)
 
         PanelEsctruturaBejerman.Visible = False
         PanelOpciones.Visible = True
@@ -233,9 +233,9 @@ Partial Public Class FormPrincipal
             Try
                 System.Windows.Forms.Application.DoEvents()
 
+                myTrans = conn.BeginTransaction()
                 FileOpen(1, OpenFileDialogEmpleados.FileName, OpenMode.Input, OpenAccess.Read, OpenShare.Shared)
 
-                myTrans = conn.BeginTransaction()
                 cmd = New SqlCeCommand("DELETE FROM Declaras WHERE Empresa = " & IdEmpresa & " AND Periodo = " & MaskedTextBoxPeriodo.Text & "  AND Tipo = '" & IIf(RadioButtonOriginal.Checked = True, "O", "R") & "' ", conn)
                 cmd.Transaction = myTrans
                 cmd.ExecuteNonQuery()
@@ -270,6 +270,7 @@ Partial Public Class FormPrincipal
 
 
             Catch ex As Exception
+                myTrans.Rollback()
                 MsgBox(ex.Message)
                 Exit Sub
             Finally

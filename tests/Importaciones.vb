@@ -41,6 +41,11 @@ Public Class Importaciones
                 Assert.Equal(Declaracion.Esperado(2, 1, 3600, 3000, 100, 0, 6700), Declaracion.Totales(f))
                 Assert.Equal({"1000", "800"}, Consultar("SELECT CAST(Remuneracion / 100 AS INTEGER) AS Fila FROM Declaras ORDER BY Empleado"))
             Next
+            Mensajes.Clear()
+            Archivos.Enqueue(Path.Combine(Path.GetTempPath(), "NoEsta.txt"))
+            f.ButtonImportarAportes.PerformClick()
+            Assert.StartsWith("Hubo un error : ", Mensajes.Single())
+            Assert.Equal({"1000", "800"}, Consultar("SELECT CAST(Remuneracion / 100 AS INTEGER) AS Fila FROM Declaras ORDER BY Empleado"))
         Finally
             Cerrar()
         End Try
@@ -57,6 +62,12 @@ Public Class Importaciones
                                            Linea("20285554447", "08.000.000", "-000160000", "0000000000"))
             Assert.Equal(Declaracion.Esperado(2, 1, 3600, 3000, 0, 0, 6600), Declaracion.Totales(f))
             Assert.Equal({"100000", "80000"}, Consultar("SELECT CAST(Remuneracion AS INTEGER) AS Fila FROM Declaras ORDER BY Empleado"))
+            ' A line whose amount is not a number stops the import and leaves the period as it was.
+            Mensajes.Clear()
+            Importar(f, f.ButtonHollistor, Linea("20123456786", "0050000000", "-000200000", "-000300000"),
+                                           Linea("20285554447", "08.000,OO0", "-000160000", "0000000000"))
+            Assert.Single(Mensajes)
+            Assert.Equal({"100000", "80000"}, Consultar("SELECT CAST(Remuneracion AS INTEGER) AS Fila FROM Declaras ORDER BY Empleado"))
         Finally
             Cerrar()
         End Try
@@ -66,7 +77,7 @@ Public Class Importaciones
     Public Sub ImportaBejermanConSusColumnas()
         Dim f = Declaracion.AbrirPeriodo()
         Try
-            f.TabControlGenerar.SelectedIndex = 1
+            Declaracion.CargarMontos(f, "100000", "2000", "3000", "100", "80000", "1600", "", "0")
             Archivos.Enqueue(Path.Combine(Carpeta, "Bejerman.xlsx"))
             f.ButtonBejerman.PerformClick()
             Assert.True(f.PanelEsctruturaBejerman.Visible)
@@ -74,9 +85,16 @@ Public Class Importaciones
             f.ComboBoxSheet.SelectedIndex = 0
             Assert.Equal({"Legajo", "CUIL", "Apellido y Nombre", "Remuneracion", "Aporte", "Cuota Sind."}, f.ComboBoxCUIL.Items.Cast(Of String))
             f.ComboBoxCUIL.SelectedIndex = 1
-            f.ComboBoxRemuneracion.SelectedIndex = 3
+            f.ComboBoxRemuneracion.SelectedIndex = 2
             f.ComboBoxAporte.SelectedIndex = 4
             f.ComboBoxCuota.SelectedIndex = 5
+            ' The names as the remuneración: the error leaves the period as it was, and the sheet open.
+            Mensajes.Clear()
+            f.ButtonProcesaBejerman.PerformClick()
+            Assert.Single(Mensajes)
+            Assert.True(f.PanelEsctruturaBejerman.Visible)
+            Assert.Equal({"100000", "80000"}, Consultar("SELECT CAST(Remuneracion AS INTEGER) AS Fila FROM Declaras ORDER BY Empleado"))
+            f.ComboBoxRemuneracion.SelectedIndex = 3
             f.ButtonProcesaBejerman.PerformClick()
             Assert.True(f.PanelOpciones.Visible And Not f.PanelEsctruturaBejerman.Visible)
             Assert.Equal(Declaracion.Esperado(2, 1, 3600, 3000, 0, 0, 6600), Declaracion.Totales(f))
