@@ -112,7 +112,7 @@ Partial Public Class FormPrincipal
     End Sub
 
     Private Sub ComboBoxSheet_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxSheet.SelectedIndexChanged
-        SheetBejerman = ComboBoxSheet.SelectedItem.ToString()
+        SheetBejerman = CStr(ComboBoxSheet.SelectedItem)
         If Trim(SheetBejerman) <> "" Then
             objXLWs = objXLWb.Worksheets(SheetBejerman)
 
@@ -128,7 +128,7 @@ Partial Public Class FormPrincipal
             ComboBoxRemuneracion.Items.Clear()
 
             For i = 1 To ColumnasBejerman
-                Letra = objXLWs.Cells(1, i).value
+                Letra = objXLWs.Cells(1, i).value & ""
                 ComboBoxAporte.Items.Add(Letra)
                 ComboBoxCUIL.Items.Add(Letra)
                 ComboBoxCuota.Items.Add(Letra)

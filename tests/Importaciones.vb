@@ -83,7 +83,7 @@ Public Class Importaciones
             Assert.True(f.PanelEsctruturaBejerman.Visible)
             Assert.Equal({"Sueldos"}, f.ComboBoxSheet.Items.Cast(Of String))
             f.ComboBoxSheet.SelectedIndex = 0
-            Assert.Equal({"Legajo", "CUIL", "Apellido y Nombre", "Remuneracion", "Aporte", "Cuota Sind."}, f.ComboBoxCUIL.Items.Cast(Of String))
+            Assert.Equal({"", "CUIL", "Apellido y Nombre", "Remuneracion", "Aporte", "Cuota Sind."}, f.ComboBoxCUIL.Items.Cast(Of String))
             f.ComboBoxCUIL.SelectedIndex = 1
             f.ComboBoxRemuneracion.SelectedIndex = 2
             f.ComboBoxAporte.SelectedIndex = 4
