@@ -406,6 +406,7 @@ Partial Public Class FormPrincipal
                                "AND Tipo = '" & IIf(RadioButtonOriginal.Checked, "O", "R") & "'", conn)
         cmd.Parameters.AddWithValue("@Empresa", IdEmpresa)
         cmd.Parameters.AddWithValue("@Periodo", MaskedTextBoxPeriodo.Text)
+        cmd.Transaction = myTrans
         cmd.ExecuteNonQuery()
 
         myTrans.Commit(CommitMode.Immediate)

@@ -316,10 +316,8 @@ Partial Public Class FormPrincipal
         cmd = New SqlCeCommand("DELETE FROM Declaras WHERE Empresa = " & IdEmpresa & " AND Periodo = " & MaskedTextBoxPeriodo.Text & " AND Tipo = '" & IIf(RadioButtonOriginal.Checked = True, "O", "R") & "'", conn)
         cmd.Transaction = myTrans
         cmd.ExecuteNonQuery()
-        myTrans.Commit(CommitMode.Immediate)
         cmd.Dispose()
 
-        myTrans = conn.BeginTransaction()
         cmd = New SqlCeCommand("INSERT INTO Declaras " _
                              & "( Periodo, Tipo, Empresa, Empleado, Remuneracion, Aporte, Cuota, Intereses, Otros ) " _
                              & "SELECT " & MaskedTextBoxPeriodo.Text & ", '" & IIf(RadioButtonOriginal.Checked = True, "O", "R") _
