@@ -48,23 +48,29 @@ Partial Public Class FormPrincipal
         If SaveFileDialogEmpleados.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ButtonExportaEmpleados.Enabled = False
 
-            ' With an empty grid no file is written, but the finish message still appears.
-            If DataGridViewEmpleadosEmpresa.RowCount > 0 Then
-                NumeroArchivo = FreeFile()
-                FileOpen(NumeroArchivo, SaveFileDialogEmpleados.FileName & ".txt", OpenMode.Output)
+            ' With an empty grid no file is written, but the finish message still appears. A row
+            ' that can't be written stops the export with its message, and the file is closed.
+            Try
+                If DataGridViewEmpleadosEmpresa.RowCount > 0 Then
+                    NumeroArchivo = FreeFile()
+                    FileOpen(NumeroArchivo, SaveFileDialogEmpleados.FileName, OpenMode.Output)
 
-                For Each row As DataGridViewRow In DataGridViewEmpleadosEmpresa.Rows
-                    ' Only rows whose Activo cell holds "S" are exported.
-                    If row.Cells("Activo").Value = "S" Then
-                        ' Each line reads CUIL;Nombre;ingreso;Afiliado. The CUIL loses its dashes,
-                        ' so "20-12345678-9" becomes "20123456789". The entry date is parsed from
-                        ' the cell's text and written as dd-MM-yyyy.
-                        PrintLine(NumeroArchivo, Replace(row.Cells("CUIL").Value, "-", "") & ";" & row.Cells("Nombre").Value & ";" & DateValue(row.Cells("ingreso").Value).ToString("dd-MM-yyyy") & ";" & row.Cells("Afiliado").Value)
-                    End If
-                Next
+                    For Each row As DataGridViewRow In DataGridViewEmpleadosEmpresa.Rows
+                        ' Only rows whose Activo cell holds "S" are exported.
+                        If row.Cells("Activo").Value = "S" Then
+                            ' Each line reads CUIL;Nombre;ingreso;Afiliado. The CUIL loses its dashes,
+                            ' so "20-12345678-9" becomes "20123456789". The entry date is parsed from
+                            ' the cell's text and written as dd-MM-yyyy.
+                            PrintLine(NumeroArchivo, Replace(row.Cells("CUIL").Value, "-", "") & ";" & row.Cells("Nombre").Value & ";" & DateValue(row.Cells("ingreso").Value).ToString("dd-MM-yyyy") & ";" & row.Cells("Afiliado").Value)
+                        End If
+                    Next
+                    FileClose(NumeroArchivo)
+                End If
+                MessageBox.Show("Proceso finalizo", "Estadistica")
+            Catch ex As Exception
                 FileClose(NumeroArchivo)
-            End If
-            MessageBox.Show("Proceso finalizo", "Estadistica")
+                MsgBox(ex.Message)
+            End Try
             ButtonExportaEmpleados.Enabled = True
         End If
 

@@ -56,7 +56,7 @@ Public Class Empleados
     <Fact>
     Public Sub ExportaLosActivosEImportaEnOtraEmpresa()
         Dim f = AbrirEmpleados()
-        Dim Archivo = Path.Combine(Path.GetTempPath(), "Empleados METALURGICA")
+        Dim Archivo = Path.Combine(Path.GetTempPath(), "Empleados METALURGICA.txt")
         Try
             Cargar(f, "20123456786", "GOMEZ ANA", True)
             Cargar(f, "20285554447", "LOPEZ LUIS", False)
@@ -66,16 +66,26 @@ Public Class Empleados
             f.ButtonGrabarEmpleado.PerformClick()
             Archivos.Enqueue(Archivo)
             f.ButtonExportaEmpleados.PerformClick()
-            Assert.Equal({"20123456786;GOMEZ ANA;01-03-2020;S"}, File.ReadAllLines(Archivo & ".txt"))
+            Assert.Equal({"20123456786;GOMEZ ANA;01-03-2020;S"}, File.ReadAllLines(Archivo))
             f.ButtonCancelarEmpleados.PerformClick()
             f.ComboBoxEmpresasEmpleados.SelectedIndex = 1
-            Archivos.Enqueue(Archivo & ".txt")
+            Archivos.Enqueue(Archivo)
             f.ButtonImportarEmpleados.PerformClick()
             Assert.Equal({"20-12345678-6|GOMEZ ANA|01/03/2020|S|S|"}, Grilla(f))
             Assert.Equal({"Empleados 1", "Afiliados 1"}, {f.LabelCantidadEmpleados.Text, f.LabelCantidadAfiliados.Text})
+            ' An active employee stored with no entry date stops the export with its message.
+            Consultar("INSERT INTO Empleados ( Empresa, CUIL, Nombre, Afiliado, Activo ) VALUES (2, '27-33444555-2', 'RUIZ MARTA', 'N', 'S')")
+            f.ComboBoxEmpresasEmpleados.SelectedIndex = 0
+            f.ComboBoxEmpresasEmpleados.SelectedIndex = 1
+            Mensajes.Clear()
+            Archivos.Enqueue(Archivo)
+            f.ButtonExportaEmpleados.PerformClick()
+            Assert.Single(Mensajes)
+            Assert.True(f.ButtonExportaEmpleados.Enabled)
+            Assert.Equal({"20123456786;GOMEZ ANA;01-03-2020;S"}, File.ReadAllLines(Archivo))
         Finally
             Cerrar()
-            File.Delete(Archivo & ".txt")
+            File.Delete(Archivo)
         End Try
     End Sub
 
