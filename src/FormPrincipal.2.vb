@@ -12,7 +12,7 @@ Partial Public Class FormPrincipal
         Dim NumeroLinea As Integer
 
         unalinea = ""
-        OpenFileDialogEmpleados.Filter = "*.txt|*.csv"
+        OpenFileDialogEmpleados.Filter = "*.txt;*.csv|*.txt;*.csv"
         OpenFileDialogEmpleados.FileName = "*.*"
         OpenFileDialogEmpleados.Title = "Selección de archivo de texto de aportes"
         OpenFileDialogEmpleados.ShowDialog()
@@ -113,6 +113,7 @@ Partial Public Class FormPrincipal
                                                                         cmd.ExecuteNonQuery()
                                                                     End If
                                                                 End If
+                                                                r.Close()
                                                             Else
                                                                 MsgBox("En la linea " & NumeroLinea & " el campo otros conceptos debe ser numerico")
                                                                 FileClose(1)

@@ -174,6 +174,7 @@ Partial Public Class FormPrincipal
                         cmd.ExecuteNonQuery()
                     End If
                 End If
+                rs.Close()
 
             Next
 
@@ -263,6 +264,7 @@ Partial Public Class FormPrincipal
                             cmd.ExecuteNonQuery()
                         End If
                     End If
+                    rs.Close()
                 Loop
 
                 myTrans.Commit(CommitMode.Immediate)

@@ -20,6 +20,7 @@ Partial Public Class FormPrincipal
             Dir_Array = Split(LineInput(1), ";")
             FileClose(1)
         Catch ex As Exception
+            FileClose(1)
             ' The fallback has no ";", so Dir_Array gets a single element holding the whole
             ' string.
             Dir_Array = Split("http://server.example|8888", ";")

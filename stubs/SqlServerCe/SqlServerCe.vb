@@ -138,6 +138,10 @@ Namespace System.Data.SqlServerCe
             Return Base.Read()
         End Function
 
+        Public Sub Close()
+            Base.Close()
+        End Sub
+
         Default Public ReadOnly Property Item(ByVal name As String) As Object
             Get
                 Return Base(name)
