@@ -104,7 +104,7 @@ Partial Class FormPrincipal
         Me.ButtonCierraCopia = New System.Windows.Forms.Button()
         Me.ButtonConfirmaCopia = New System.Windows.Forms.Button()
         Me.PanelEsctruturaBejerman = New System.Windows.Forms.Panel()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.ButtonCierraBejerman = New System.Windows.Forms.Button()
         Me.ButtonProcesaBejerman = New System.Windows.Forms.Button()
         Me.Label28 = New System.Windows.Forms.Label()
         Me.Label27 = New System.Windows.Forms.Label()
@@ -1206,7 +1206,7 @@ Partial Class FormPrincipal
         '
         'PanelEsctruturaBejerman
         '
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.Button1)
+        Me.PanelEsctruturaBejerman.Controls.Add(Me.ButtonCierraBejerman)
         Me.PanelEsctruturaBejerman.Controls.Add(Me.ButtonProcesaBejerman)
         Me.PanelEsctruturaBejerman.Controls.Add(Me.Label28)
         Me.PanelEsctruturaBejerman.Controls.Add(Me.Label27)
@@ -1224,18 +1224,18 @@ Partial Class FormPrincipal
         Me.PanelEsctruturaBejerman.TabIndex = 124
         Me.PanelEsctruturaBejerman.Visible = False
         '
-        'Button1
+        'ButtonCierraBejerman
         '
-        Me.Button1.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.Button1.ImageIndex = 5
-        Me.Button1.ImageList = Me.ImageList
-        Me.Button1.Location = New System.Drawing.Point(209, 131)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(102, 55)
-        Me.Button1.TabIndex = 124
-        Me.Button1.Text = "Cierra"
-        Me.Button1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.ButtonCierraBejerman.ImageAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.ButtonCierraBejerman.ImageIndex = 5
+        Me.ButtonCierraBejerman.ImageList = Me.ImageList
+        Me.ButtonCierraBejerman.Location = New System.Drawing.Point(209, 131)
+        Me.ButtonCierraBejerman.Name = "ButtonCierraBejerman"
+        Me.ButtonCierraBejerman.Size = New System.Drawing.Size(102, 55)
+        Me.ButtonCierraBejerman.TabIndex = 124
+        Me.ButtonCierraBejerman.Text = "Cierra"
+        Me.ButtonCierraBejerman.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.ButtonCierraBejerman.UseVisualStyleBackColor = True
         '
         'ButtonProcesaBejerman
         '
@@ -2047,7 +2047,7 @@ Partial Class FormPrincipal
     Friend WithEvents Label27 As System.Windows.Forms.Label
     Friend WithEvents Label25 As System.Windows.Forms.Label
     Friend WithEvents ButtonProcesaBejerman As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents ButtonCierraBejerman As System.Windows.Forms.Button
     Friend WithEvents CheckBoxCalculaPorcentaje As System.Windows.Forms.CheckBox
     Friend WithEvents ButtonHollistor As System.Windows.Forms.Button
     Friend WithEvents ButtonCopiar As System.Windows.Forms.Button

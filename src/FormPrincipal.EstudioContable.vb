@@ -558,7 +558,7 @@ Partial Public Class FormPrincipal
     ''' The companies, employees and generation screens all require valid accounting-firm data
     ''' first. On failure the message is shown and the accounting-firm panel is opened instead.
     ''' </summary>
-    Private Sub ButtonEmpresas_Click_1(sender As Object, e As EventArgs) Handles ButtonEmpresas.Click
+    Private Sub ButtonEmpresas_Click(sender As Object, e As EventArgs) Handles ButtonEmpresas.Click
         VerificarConta()
         If DatosConta = False Then
             msg = MensajeErrorEstudioContable
@@ -587,7 +587,7 @@ Partial Public Class FormPrincipal
 
     End Sub
 
-    Private Sub ButtonEmpleados_Click_1(sender As Object, e As EventArgs) Handles ButtonEmpleados.Click
+    Private Sub ButtonEmpleados_Click(sender As Object, e As EventArgs) Handles ButtonEmpleados.Click
         VerificarConta()
         If DatosConta = False Then
             msg = MensajeErrorEstudioContable
@@ -611,7 +611,7 @@ Partial Public Class FormPrincipal
         End If
     End Sub
 
-    Private Sub ButtonDatosConta_Click_1(sender As Object, e As EventArgs) Handles ButtonDatosConta.Click
+    Private Sub ButtonDatosConta_Click(sender As Object, e As EventArgs) Handles ButtonDatosConta.Click
         DesactivaBarra()
         GroupBoxEstudioContable.Top = 4
         GroupBoxEstudioContable.Left = 208
@@ -626,11 +626,11 @@ Partial Public Class FormPrincipal
         IniciaGroupConta = False
     End Sub
 
-    Private Sub ButtonDescargaActualizaciones_Click_1(sender As Object, e As EventArgs) Handles ButtonDescargaActualizaciones.Click
+    Private Sub ButtonDescargaActualizaciones_Click(sender As Object, e As EventArgs) Handles ButtonDescargaActualizaciones.Click
         FormActualizaciones.ShowDialog()
     End Sub
 
-    Private Sub ButtonGenerar_Click_1(sender As Object, e As EventArgs) Handles ButtonGenerar.Click
+    Private Sub ButtonGenerar_Click(sender As Object, e As EventArgs) Handles ButtonGenerar.Click
         VerificarConta()
         If DatosConta = False Then
             msg = MensajeErrorEstudioContable

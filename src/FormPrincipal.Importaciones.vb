@@ -286,7 +286,7 @@ Partial Public Class FormPrincipal
 
 #End Region
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub ButtonCierraBejerman_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCierraBejerman.Click
 
         objXLWb.Close()
         objXLApp.Quit()
@@ -334,7 +334,7 @@ Partial Public Class FormPrincipal
         CargarGrillaDeclara()
     End Sub
 
-    Private Sub ButtonCierraCopia_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCierraCopia.Click
+    Private Sub ButtonCierraCopia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCierraCopia.Click
         PanelCopiaPeriodo.Visible = False
     End Sub
     Private Sub VerificarDLL()

@@ -22,12 +22,12 @@ Public Class EstudioContable
         Dim f = Abrir()
         Try
             File.Delete(Path.Combine(Carpeta, "Pagar.jpg"))
-            Llamar(f, "ButtonDescargaActualizaciones_Click_1", f.ButtonDescargaActualizaciones, EventArgs.Empty)
+            Llamar(f, "ButtonDescargaActualizaciones_Click", f.ButtonDescargaActualizaciones, EventArgs.Empty)
             Assert.Contains("Pagar.jpg: no se pudo descargar", Ventanas)
             Assert.False(File.Exists(Path.Combine(Carpeta, "Pagar.jpg")))
             Ventanas.Clear()
             Using Servidor.Iniciar(Servidor.Direccion, Carpeta)
-                Llamar(f, "ButtonDescargaActualizaciones_Click_1", f.ButtonDescargaActualizaciones, EventArgs.Empty)
+                Llamar(f, "ButtonDescargaActualizaciones_Click", f.ButtonDescargaActualizaciones, EventArgs.Empty)
             End Using
             Assert.Equal(7, Ventanas.Count)
             Assert.Contains("Pagar.jpg: " & New FileInfo(Path.Combine(Carpeta, "Descargas", "Pagar.jpg")).Length & " bytes", Ventanas)
