@@ -51,7 +51,7 @@ Partial Public Class FormPrincipal
         PorcentajeCuota = DatoNumerico("PORCUO")
         DataGridViewDeclaras.DataSource = Nothing
         PanelGrabar.Visible = False
-        PanelEsctruturaBejerman.Visible = False
+        PanelEstructuraBejerman.Visible = False
         PanelCopiaPeriodo.Visible = False
         PanelOpciones.Visible = True
         ButtonGeneraDeclara.Enabled = False
@@ -177,7 +177,7 @@ Partial Public Class FormPrincipal
         LabelTotalCuota.Text = FormatNumber(NumTotalCuotas, 2)
         LabelTotalOtros.Text = FormatNumber(NumTotalOtros, 2)
         LabelTotalIntereses.Text = FormatNumber(NumTotalIntereses, 2)
-        LabeTotalDeposito.Text = FormatNumber(NumTotalDeposito, 2)
+        LabelTotalDeposito.Text = FormatNumber(NumTotalDeposito, 2)
 
         Vencimiento3 = Date.ParseExact(SegundoVencimiento, "yyyyMMdd", Globalization.CultureInfo.InvariantCulture)
         If Vencimiento3 > Vencimiento1 Then

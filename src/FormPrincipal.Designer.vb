@@ -78,7 +78,7 @@ Partial Class FormPrincipal
         Me.LabelFechaPagoElectronico = New System.Windows.Forms.Label()
         Me.LabelTasa = New System.Windows.Forms.Label()
         Me.Label21 = New System.Windows.Forms.Label()
-        Me.LabeTotalDeposito = New System.Windows.Forms.Label()
+        Me.LabelTotalDeposito = New System.Windows.Forms.Label()
         Me.Label26 = New System.Windows.Forms.Label()
         Me.LabelTotalIntereses = New System.Windows.Forms.Label()
         Me.Label24 = New System.Windows.Forms.Label()
@@ -103,7 +103,7 @@ Partial Class FormPrincipal
         Me.MaskedTextBoxPeriodoCopia = New System.Windows.Forms.MaskedTextBox()
         Me.ButtonCierraCopia = New System.Windows.Forms.Button()
         Me.ButtonConfirmaCopia = New System.Windows.Forms.Button()
-        Me.PanelEsctruturaBejerman = New System.Windows.Forms.Panel()
+        Me.PanelEstructuraBejerman = New System.Windows.Forms.Panel()
         Me.ButtonCierraBejerman = New System.Windows.Forms.Button()
         Me.ButtonProcesaBejerman = New System.Windows.Forms.Button()
         Me.Label28 = New System.Windows.Forms.Label()
@@ -180,7 +180,7 @@ Partial Class FormPrincipal
         Me.TabPage1.SuspendLayout()
         Me.TabPage2.SuspendLayout()
         Me.PanelCopiaPeriodo.SuspendLayout()
-        Me.PanelEsctruturaBejerman.SuspendLayout()
+        Me.PanelEstructuraBejerman.SuspendLayout()
         Me.PanelOpciones.SuspendLayout()
         CType(Me.DataGridViewDeclaras, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.PanelGrabar.SuspendLayout()
@@ -890,7 +890,7 @@ Partial Class FormPrincipal
         Me.TabPage1.Controls.Add(Me.LabelFechaPagoElectronico)
         Me.TabPage1.Controls.Add(Me.LabelTasa)
         Me.TabPage1.Controls.Add(Me.Label21)
-        Me.TabPage1.Controls.Add(Me.LabeTotalDeposito)
+        Me.TabPage1.Controls.Add(Me.LabelTotalDeposito)
         Me.TabPage1.Controls.Add(Me.Label26)
         Me.TabPage1.Controls.Add(Me.LabelTotalIntereses)
         Me.TabPage1.Controls.Add(Me.Label24)
@@ -956,16 +956,16 @@ Partial Class FormPrincipal
         Me.Label21.TabIndex = 140
         Me.Label21.Text = "Total Deposito"
         '
-        'LabeTotalDeposito
+        'LabelTotalDeposito
         '
-        Me.LabeTotalDeposito.BackColor = System.Drawing.SystemColors.Window
-        Me.LabeTotalDeposito.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.LabeTotalDeposito.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LabeTotalDeposito.Location = New System.Drawing.Point(378, 269)
-        Me.LabeTotalDeposito.Name = "LabeTotalDeposito"
-        Me.LabeTotalDeposito.Size = New System.Drawing.Size(69, 20)
-        Me.LabeTotalDeposito.TabIndex = 139
-        Me.LabeTotalDeposito.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LabelTotalDeposito.BackColor = System.Drawing.SystemColors.Window
+        Me.LabelTotalDeposito.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LabelTotalDeposito.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelTotalDeposito.Location = New System.Drawing.Point(378, 269)
+        Me.LabelTotalDeposito.Name = "LabelTotalDeposito"
+        Me.LabelTotalDeposito.Size = New System.Drawing.Size(69, 20)
+        Me.LabelTotalDeposito.TabIndex = 139
+        Me.LabelTotalDeposito.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label26
         '
@@ -1141,7 +1141,7 @@ Partial Class FormPrincipal
         'TabPage2
         '
         Me.TabPage2.Controls.Add(Me.PanelCopiaPeriodo)
-        Me.TabPage2.Controls.Add(Me.PanelEsctruturaBejerman)
+        Me.TabPage2.Controls.Add(Me.PanelEstructuraBejerman)
         Me.TabPage2.Controls.Add(Me.PanelOpciones)
         Me.TabPage2.Controls.Add(Me.DataGridViewDeclaras)
         Me.TabPage2.Controls.Add(Me.PanelGrabar)
@@ -1204,25 +1204,25 @@ Partial Class FormPrincipal
         Me.ButtonConfirmaCopia.Text = "Copiar"
         Me.ButtonConfirmaCopia.UseVisualStyleBackColor = True
         '
-        'PanelEsctruturaBejerman
+        'PanelEstructuraBejerman
         '
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.ButtonCierraBejerman)
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.ButtonProcesaBejerman)
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.Label28)
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.Label27)
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.Label25)
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.Label23)
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.ComboBoxCuota)
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.ComboBoxAporte)
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.ComboBoxRemuneracion)
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.ComboBoxCUIL)
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.Label22)
-        Me.PanelEsctruturaBejerman.Controls.Add(Me.ComboBoxSheet)
-        Me.PanelEsctruturaBejerman.Location = New System.Drawing.Point(13, 84)
-        Me.PanelEsctruturaBejerman.Name = "PanelEsctruturaBejerman"
-        Me.PanelEsctruturaBejerman.Size = New System.Drawing.Size(652, 214)
-        Me.PanelEsctruturaBejerman.TabIndex = 124
-        Me.PanelEsctruturaBejerman.Visible = False
+        Me.PanelEstructuraBejerman.Controls.Add(Me.ButtonCierraBejerman)
+        Me.PanelEstructuraBejerman.Controls.Add(Me.ButtonProcesaBejerman)
+        Me.PanelEstructuraBejerman.Controls.Add(Me.Label28)
+        Me.PanelEstructuraBejerman.Controls.Add(Me.Label27)
+        Me.PanelEstructuraBejerman.Controls.Add(Me.Label25)
+        Me.PanelEstructuraBejerman.Controls.Add(Me.Label23)
+        Me.PanelEstructuraBejerman.Controls.Add(Me.ComboBoxCuota)
+        Me.PanelEstructuraBejerman.Controls.Add(Me.ComboBoxAporte)
+        Me.PanelEstructuraBejerman.Controls.Add(Me.ComboBoxRemuneracion)
+        Me.PanelEstructuraBejerman.Controls.Add(Me.ComboBoxCUIL)
+        Me.PanelEstructuraBejerman.Controls.Add(Me.Label22)
+        Me.PanelEstructuraBejerman.Controls.Add(Me.ComboBoxSheet)
+        Me.PanelEstructuraBejerman.Location = New System.Drawing.Point(13, 84)
+        Me.PanelEstructuraBejerman.Name = "PanelEstructuraBejerman"
+        Me.PanelEstructuraBejerman.Size = New System.Drawing.Size(652, 214)
+        Me.PanelEstructuraBejerman.TabIndex = 124
+        Me.PanelEstructuraBejerman.Visible = False
         '
         'ButtonCierraBejerman
         '
@@ -1916,8 +1916,8 @@ Partial Class FormPrincipal
         Me.TabPage2.ResumeLayout(False)
         Me.PanelCopiaPeriodo.ResumeLayout(False)
         Me.PanelCopiaPeriodo.PerformLayout()
-        Me.PanelEsctruturaBejerman.ResumeLayout(False)
-        Me.PanelEsctruturaBejerman.PerformLayout()
+        Me.PanelEstructuraBejerman.ResumeLayout(False)
+        Me.PanelEstructuraBejerman.PerformLayout()
         Me.PanelOpciones.ResumeLayout(False)
         CType(Me.DataGridViewDeclaras, System.ComponentModel.ISupportInitialize).EndInit()
         Me.PanelGrabar.ResumeLayout(False)
@@ -2003,7 +2003,7 @@ Partial Class FormPrincipal
     Friend WithEvents LabelAfiliadosDeclara As System.Windows.Forms.Label
     Friend WithEvents LabelEmpleadosDeclara As System.Windows.Forms.Label
     Friend WithEvents Label21 As System.Windows.Forms.Label
-    Friend WithEvents LabeTotalDeposito As System.Windows.Forms.Label
+    Friend WithEvents LabelTotalDeposito As System.Windows.Forms.Label
     Friend WithEvents Label26 As System.Windows.Forms.Label
     Friend WithEvents LabelTotalIntereses As System.Windows.Forms.Label
     Friend WithEvents Label24 As System.Windows.Forms.Label
@@ -2035,7 +2035,7 @@ Partial Class FormPrincipal
     Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ButtonBejerman As System.Windows.Forms.Button
 
-    Friend WithEvents PanelEsctruturaBejerman As System.Windows.Forms.Panel
+    Friend WithEvents PanelEstructuraBejerman As System.Windows.Forms.Panel
     Friend WithEvents ComboBoxSheet As System.Windows.Forms.ComboBox
     Friend WithEvents ComboBoxCuota As System.Windows.Forms.ComboBox
     Friend WithEvents ComboBoxAporte As System.Windows.Forms.ComboBox

@@ -96,7 +96,7 @@ Partial Public Class FormPrincipal
         If RadioButtonSegundoVencimiento.Checked Then
             Escribir({"Segundo vencimiento: " & DateTimePickerSegundoVencimiento.Value.ToShortDateString() & "    Tasa de interés: " & LabelTasa.Text}, Fuente)
         End If
-        Escribir({"Total a depositar: " & LabeTotalDeposito.Text}, Titulo)
+        Escribir({"Total a depositar: " & LabelTotalDeposito.Text}, Titulo)
         Documento.Save(Archivo)
     End Sub
 

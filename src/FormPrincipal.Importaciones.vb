@@ -83,7 +83,7 @@ Partial Public Class FormPrincipal
         If OpenFileDialogEmpleados.FileName <> "*.*" Then
 
             PanelOpciones.Visible = False
-            PanelEsctruturaBejerman.Visible = True
+            PanelEstructuraBejerman.Visible = True
 
             objXLApp = New Microsoft.Office.Interop.Excel.Application
             objXLWb = objXLApp.Workbooks.Open(OpenFileDialogEmpleados.FileName)
@@ -95,7 +95,7 @@ Partial Public Class FormPrincipal
 
 
         Else
-            PanelEsctruturaBejerman.Visible = False
+            PanelEstructuraBejerman.Visible = False
         End If
 
     End Sub
@@ -193,7 +193,7 @@ Partial Public Class FormPrincipal
         releaseObject(objXLApp)
         releaseObject(objXLWb)
 
-        PanelEsctruturaBejerman.Visible = False
+        PanelEstructuraBejerman.Visible = False
         PanelOpciones.Visible = True
 
     End Sub
@@ -293,7 +293,7 @@ Partial Public Class FormPrincipal
         releaseObject(objXLApp)
         releaseObject(objXLWb)
 
-        PanelEsctruturaBejerman.Visible = False
+        PanelEstructuraBejerman.Visible = False
         PanelOpciones.Visible = True
     End Sub
 

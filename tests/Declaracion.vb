@@ -33,7 +33,7 @@ Public Class Declaracion
 
     Friend Shared Function Totales(ByVal f As FormPrincipal) As String()
         Return {f.LabelEmpleadosDeclara.Text, f.LabelAfiliadosDeclara.Text, f.LabelTotalAporte.Text, f.LabelTotalCuota.Text,
-                f.LabelTotalOtros.Text, f.LabelTotalIntereses.Text, f.LabeTotalDeposito.Text}
+                f.LabelTotalOtros.Text, f.LabelTotalIntereses.Text, f.LabelTotalDeposito.Text}
     End Function
 
     Friend Shared Function Esperado(ByVal empleados As Integer, ByVal afiliados As Integer, ParamArray montos As Double()) As String()

@@ -23,7 +23,7 @@ Public Class Generacion
                     Function(i) Text.Encoding.GetEncoding(1252).GetString(p.Contents.Elements.GetDictionary(i).Stream.UnfilteredValue))))
             Assert.Contains("METALURGICA DEL LITORAL SA", Texto)
             Assert.Contains("2026/11", Texto)
-            Assert.Contains("Total a depositar: " & f.LabeTotalDeposito.Text, Texto)
+            Assert.Contains("Total a depositar: " & f.LabelTotalDeposito.Text, Texto)
         Finally
             Cerrar()
         End Try

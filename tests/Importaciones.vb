@@ -80,7 +80,7 @@ Public Class Importaciones
             Declaracion.CargarMontos(f, "100000", "2000", "3000", "100", "80000", "1600", "", "0")
             Archivos.Enqueue(Path.Combine(Carpeta, "Bejerman.xlsx"))
             f.ButtonBejerman.PerformClick()
-            Assert.True(f.PanelEsctruturaBejerman.Visible)
+            Assert.True(f.PanelEstructuraBejerman.Visible)
             Assert.Equal({"Sueldos"}, f.ComboBoxSheet.Items.Cast(Of String))
             f.ComboBoxSheet.SelectedIndex = 0
             Assert.Equal({"", "CUIL", "Apellido y Nombre", "Remuneracion", "Aporte", "Cuota Sind."}, f.ComboBoxCUIL.Items.Cast(Of String))
@@ -92,11 +92,11 @@ Public Class Importaciones
             Mensajes.Clear()
             f.ButtonProcesaBejerman.PerformClick()
             Assert.Single(Mensajes)
-            Assert.True(f.PanelEsctruturaBejerman.Visible)
+            Assert.True(f.PanelEstructuraBejerman.Visible)
             Assert.Equal({"100000", "80000"}, Consultar("SELECT CAST(Remuneracion AS INTEGER) AS Fila FROM Declaras ORDER BY Empleado"))
             f.ComboBoxRemuneracion.SelectedIndex = 3
             f.ButtonProcesaBejerman.PerformClick()
-            Assert.True(f.PanelOpciones.Visible And Not f.PanelEsctruturaBejerman.Visible)
+            Assert.True(f.PanelOpciones.Visible And Not f.PanelEstructuraBejerman.Visible)
             Assert.Equal(Declaracion.Esperado(2, 1, 3600, 3000, 0, 0, 6600), Declaracion.Totales(f))
         Finally
             Cerrar()
