@@ -79,12 +79,12 @@ Partial Public Class FormPrincipal
     End Sub
 
     Private Sub MaskedTextBoxPeriodo_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MaskedTextBoxPeriodo.KeyPress
-        Dim keyAscii As Short = CShort(Asc(e.KeyChar))
+        Dim keyAscii As Short = Asc(e.KeyChar)
         keyAscii = SoloNumerosCUI(keyAscii)
         If keyAscii = 0 Then
             e.Handled = True
         End If
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             CargarPeriodo()
             RadioButtonOriginal.Focus()
         End If
@@ -309,7 +309,7 @@ Partial Public Class FormPrincipal
             e.KeyChar = Separador
             If TextBoxRemuneracion.Text.Contains(Separador) Then e.Handled = True
         End If
-        If SoloNumerosMoneda(CShort(Asc(e.KeyChar))) = 0 Then e.Handled = True
+        If SoloNumerosMoneda(Asc(e.KeyChar)) = 0 Then e.Handled = True
         If e.KeyChar = ChrW(Keys.Enter) Then TextBoxAporte.Focus()
     End Sub
 

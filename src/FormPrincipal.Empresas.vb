@@ -118,7 +118,7 @@ Partial Public Class FormPrincipal
     ''' The CUIT and CUIL boxes take digits; Enter moves on to the next box.
     ''' </summary>
     Private Sub MaskedTextBoxCuitAlta_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MaskedTextBoxCuitAlta.KeyPress, MaskedTextBoxCUILAlta.KeyPress
-        If SoloNumerosCUI(CShort(Asc(e.KeyChar))) = 0 Then e.Handled = True
+        If SoloNumerosCUI(Asc(e.KeyChar)) = 0 Then e.Handled = True
         If e.KeyChar = vbCr Then SendKeys.Send("{TAB}")
     End Sub
 

@@ -34,7 +34,7 @@ Partial Public Class FormPrincipal
     End Sub
 
     Private Sub MaskedTextBoxPeriodoCopia_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MaskedTextBoxPeriodoCopia.KeyPress
-        Dim keyAscii As Short = CShort(Asc(e.KeyChar))
+        Dim keyAscii As Short = Asc(e.KeyChar)
         ' A return of 0 from SoloNumerosCUI means the key is rejected.
         keyAscii = SoloNumerosCUI(keyAscii)
         If keyAscii = 0 Then
@@ -42,7 +42,7 @@ Partial Public Class FormPrincipal
         End If
         ' Enter loads the due dates for the typed period and then moves focus to
         ' RadioButtonOriginal.
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             BuscarVencimientos()
             RadioButtonOriginal.Focus()
         End If
@@ -532,13 +532,13 @@ Partial Public Class FormPrincipal
     ''' Enter moves focus to the save button, and the key itself is not blocked.
     ''' </summary>
     Private Sub TextBoxMailConta_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBoxMailConta.KeyPress
-        If e.KeyChar = Chr(13) Then
+        If e.KeyChar = vbCr Then
             ButtonModificaConta.Focus()
         End If
         ' A quote, comma or space is replaced by a null character instead of the typed key.
         If e.KeyChar = "'" Then e.KeyChar = vbNullChar
-        If e.KeyChar = "," Then e.KeyChar = Chr(0)
-        If e.KeyChar = " " Then e.KeyChar = Chr(0)
+        If e.KeyChar = "," Then e.KeyChar = vbNullChar
+        If e.KeyChar = " " Then e.KeyChar = vbNullChar
     End Sub
 
     Private Sub TextBoxMailConta_TextChanged(sender As Object, e As EventArgs) Handles TextBoxMailConta.TextChanged
