@@ -5,15 +5,6 @@ Imports Microsoft.Office.Interop
 Partial Public Class FormPrincipal
     Inherits System.Windows.Forms.Form
 
-#Region "Firmas"
-
-#End Region
-
-#Region "Bejerman"
-
-#End Region
-
-#Region "Bejerman"
     Private Sub RadioButtonPrimerVencimiento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonPrimerVencimiento.Click
 
         If RadioButtonSegundoVencimiento.Checked = True Then
@@ -68,6 +59,7 @@ Partial Public Class FormPrincipal
 
     End Sub
 
+#Region "Bejerman"
     Private Sub ButtonBejerman_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonBejerman.Click
 
         ComboBoxSheet.Items.Clear()

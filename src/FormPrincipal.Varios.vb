@@ -10,9 +10,6 @@ Imports System.ComponentModel
 Partial Public Class FormPrincipal
     Inherits System.Windows.Forms.Form
 
-    'Requerido por el Diseñador de Windows Forms
-
-
     Private Sub TabControlGenerar_Selecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles TabControlGenerar.Selecting
         ' Selecting fires before the switch, so SelectedIndex is still the tab being left. The
         ' grid selection is cleared when leaving tab 1, not when entering it.
